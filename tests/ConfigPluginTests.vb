@@ -1,7 +1,12 @@
 ' The dialog's jobs, through the form as the host calls it (run with MONO_IOMAP=all, under a display).
 Public Class FormulaireTests
 
-    Private Shared ReadOnly _Dossier As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName
+    Private Shared ReadOnly _Dossier As String = NouveauDossier()
+
+    ' A new empty folder under the temporary folder.
+    Friend Shared Function NouveauDossier() As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName
+    End Function
 
     Private Shared Function Ouvrir(xml As String) As IDirectPlanningPluginForm
         Dim oForm As IDirectPlanningPluginForm = New frmConfigPlugin_Dranozo01
@@ -77,7 +82,7 @@ Public Class PluginTests
     <Fact>
     Public Sub Controler_Repertoire_ecrit_dans_le_repertoire()
         Dim oPlugin As New claPlugin_Dranozo01
-        Dim l_dossier As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName
+        Dim l_dossier As String = FormulaireTests.NouveauDossier()
         Assert.True(oPlugin.Controler_Repertoire(l_dossier))
         Assert.Equal("", oPlugin.Message)
         Assert.Empty(IO.Directory.GetFiles(l_dossier))
