@@ -200,6 +200,7 @@ Public Class frmConfigPlugin_Dranozo01
             End If
         End If
 
+        ofrmBrowse.Dispose()
         ofrmBrowse = Nothing
     End Sub
 
