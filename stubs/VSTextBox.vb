@@ -41,7 +41,7 @@ Namespace CalreVo.Controls
             Controls.AddRange({_lbl, _txt, _lbtn, _rbtn})
             AddHandler _lbtn.Click, Sub(s, e) RaiseEvent LeftButtonClick(Me, e)
             AddHandler _rbtn.Click, Sub(s, e) RaiseEvent RightButtonClick(Me, e)
-            Disposer()
+            Placer()
         End Sub
 
         Public Property LabelText As String
@@ -108,7 +108,7 @@ Namespace CalreVo.Controls
             End Get
             Set(value As Integer)
                 _BoxLeft = value
-                Disposer()
+                Placer()
             End Set
         End Property
 
@@ -118,7 +118,7 @@ Namespace CalreVo.Controls
             End Get
             Set(value As Integer)
                 _BoxWidth = value
-                Disposer()
+                Placer()
             End Set
         End Property
 
@@ -157,13 +157,13 @@ Namespace CalreVo.Controls
             Set(value As Boolean)
                 _RbtnVisible = value
                 _rbtn.Visible = value
-                Disposer()
+                Placer()
             End Set
         End Property
 
         ' Label on the left, the box from BoxLeft, the left button before it, the right button at
         ' the end of the box.
-        Private Sub Disposer()
+        Private Sub Placer()
             _lbl.Location = New Point(0, 3)
             _lbtn.SetBounds(0, 0, 20, 20)
             _txt.SetBounds(_BoxLeft, 0, _BoxWidth - If(_RbtnVisible, 20, 0), 20)
